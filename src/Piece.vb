@@ -28,6 +28,11 @@ Public Class Piece
         Return queen
     End Function
 
+    ' makes this piece a queen
+    Sub makeQueen()
+        queen = True
+    End Sub
+
     ' returns the direction in which the piece is moving
     Function getOrientation() As Integer
         Return orientation

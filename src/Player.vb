@@ -13,6 +13,10 @@ Public Class Player
         Return color
     End Function
 
+    Function getName() As String
+        Return name
+    End Function
+
     Public Property victories() As Integer
         Get
             Return score
